@@ -89,7 +89,7 @@ Namespace ASP
             parser.AddParsedSubObject(recordStyleLink)
             jqueryStyleLink = __BuildControl__control7()
             parser.AddParsedSubObject(jqueryStyleLink)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 16005, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 602, True))
             Return head
         End Function
 
@@ -115,7 +115,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control9(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(16005, 1865, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(602, 1964, True))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -620,19 +620,19 @@ Namespace ASP
             Dim registrationButton, regCloseButton As HtmlInputButton
             Dim requestCodeHidden As HtmlInputHidden
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(17870, 1779, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2566, 103, True))
             stockRepeater = __BuildControlrptBloodBagStock()
             parser.AddParsedSubObject(stockRepeater)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19649, 270, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2669, 17, True))
             noDataLabel = __BuildControlLBLnodataApproved()
             parser.AddParsedSubObject(noDataLabel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(19919, 406, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2686, 55, True))
             detailLabel = __BuildControlLBLdetail()
             parser.AddParsedSubObject(detailLabel)
             parser.AddParsedSubObject(New LiteralControl("                        " & vbCrLf & "                                "))
             statusGrid = __BuildControlgrdStatusInfo()
             parser.AddParsedSubObject(statusGrid)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20325, 274, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2741, 84, True))
             donorCountSpan = __BuildControlspanDonorCount()
             parser.AddParsedSubObject(donorCountSpan)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
@@ -690,7 +690,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             scriptManager = __BuildControlScriptManager1()
             parser.AddParsedSubObject(scriptManager)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20599, 295, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2825, 5, True))
             updatePanel = __BuildControlUPDpanel()
             parser.AddParsedSubObject(updatePanel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    </div>" & vbCrLf & "            </div>" & vbCrLf & "    "))
@@ -710,7 +710,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
             head = __BuildControl__control2()
             parser.AddParsedSubObject(head)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20894, 482, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2830, 12, True))
             titleDiv = __BuildControldivPatientTitle()
             parser.AddParsedSubObject(titleDiv)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
