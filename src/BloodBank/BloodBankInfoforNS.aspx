@@ -9,6 +9,16 @@
     <link href="../css/EMRStyle.css" rel="stylesheet" type="text/css" />
     <link href="../CSS/EMRPatientRecord.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" />
+    <script src="../node_modules/jquery/dist/jquery.min.js" type="text/javascript"></script>
+    <script type="text/javascript">
+        // A click on a request's row shows its bags: the row's code and date go into the hidden
+        // fields that btnStatusProcess posts back.
+        $(document).on('click', '#DIVrepeater1 tr.TableData', function () {
+            $('#hidReuestCode').val($(this).find('input[id*="hidRequestCode"]').val());
+            $('#hidRequestDate').val($(this).find('input[id*="hidRequestDate"]').val());
+            $('#btnStatusProcess').click();
+        });
+    </script>
 </head>
 <body>
     <div id="divPatientTitle" runat="server" class="TitleDisplay">
@@ -19,7 +29,7 @@
     </asp:ScriptManager>
     <asp:UpdatePanel ID="UPDpanel" runat="server" Style="width : 100%; height: 100%; box-sizing : border-box;">
         <ContentTemplate>
-            <div class="content" style="height: 95%; width: 100%;">
+            <div id="DIVrepeater1" class="content" style="height: 95%; width: 100%;">
                 <asp:Repeater ID="rptBloodBagStock" runat="server">
                     <HeaderTemplate>
                         <div style="float: left; width: 100%; height: 23px; overflow: hidden;">
