@@ -28,6 +28,7 @@ Public Class BloodRequestStatusTests
             Assert.Equal({"TBR-1", "TBR-2", "TBR-5"}, RowValues(page, "hidRequestCode"))
             Assert.Equal({"1", "2", "3"}, RowValues(page, "hidSLno"))
             Assert.Contains("Packed Red Cells - Platelets", page)
+            Assert.Matches("<td[^>]*>\s*Request Code\s*</td>", page)
             Assert.DoesNotContain("No Blood Requisition Found", page)
         End Using
     End Function
