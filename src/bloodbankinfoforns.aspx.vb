@@ -17,7 +17,7 @@ Partial Class BloodBank_BloodBankInfoforNS
 
         Try
             Dim objbb As New BloodBankBLL
-            Dim tblMain As New DataTable
+            Dim tblMain As DataTable
             ' Len returns 0 for a missing pt_no, so the repeater and both labels are then left as
             ' they are.
             If Len(Request("pt_no")) > 0 Then
@@ -82,14 +82,9 @@ Partial Class BloodBank_BloodBankInfoforNS
     Protected Sub btnStatusProcess_ServerClick(sender As Object, e As EventArgs) Handles btnStatusProcess.ServerClick
         Try
             Dim reqcode As String = hidReuestCode.Value.Trim()
-            Dim reqdate As String = hidRequestDate.Value.Trim()
-            Dim pt_request_date As Date = Nothing
-            Dim gen As New GenFunction
-            Dim ptNo As String = Request("pt_no")
 
             Dim objbb As New BloodBankBLL
-            Dim tbl As New DataTable
-            tbl = objbb.NSstatusInfoList(reqcode.Trim(), Trim(Session("HoCode")))
+            Dim tbl As DataTable = objbb.NSstatusInfoList(reqcode, Trim(Session("HoCode")))
 
             If tbl.Rows.Count > 0 Then
                 tbl.Columns.Add("SlNo").SetOrdinal(0)
@@ -102,7 +97,7 @@ Partial Class BloodBank_BloodBankInfoforNS
                 spnCount.Visible = True
                 ' The request code comes from a hidden field filled in the browser, so it is
                 ' HTML-encoded before display.
-                LBLdetail.Text = "Details - Request# : " & HttpUtility.HtmlEncode(reqcode.Trim())
+                LBLdetail.Text = "Details - Request# : " & HttpUtility.HtmlEncode(reqcode)
             Else
                 grdStatusInfo.DataSource = Nothing
                 grdStatusInfo.DataBind()
