@@ -77,18 +77,12 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control2() As HtmlHead
             Dim head As New HtmlHead("head")
-            Dim title As HtmlTitle = __BuildControl__control3()
-            Dim iconLink, styleLink, recordStyleLink, jqueryStyleLink As HtmlLink
             Dim parser As IParserAccessor = head
-            parser.AddParsedSubObject(title)
-            iconLink = __BuildControl__control4()
-            parser.AddParsedSubObject(iconLink)
-            styleLink = __BuildControl__control5()
-            parser.AddParsedSubObject(styleLink)
-            recordStyleLink = __BuildControl__control6()
-            parser.AddParsedSubObject(recordStyleLink)
-            jqueryStyleLink = __BuildControl__control7()
-            parser.AddParsedSubObject(jqueryStyleLink)
+            parser.AddParsedSubObject(__BuildControl__control3())
+            parser.AddParsedSubObject(__BuildControl__control4())
+            parser.AddParsedSubObject(__BuildControl__control5())
+            parser.AddParsedSubObject(__BuildControl__control6())
+            parser.AddParsedSubObject(__BuildControl__control7())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 602, True))
             Return head
         End Function
@@ -340,46 +334,21 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control10(ByVal __ctrl As Control)
-            Dim slNoLiteral As DataBoundLiteralControl = __BuildControl__control11()
-            Dim componentsHidden As HtmlInputHidden
-            Dim departmentLiteral As DataBoundLiteralControl
-            Dim departmentHidden As HtmlInputHidden
-            Dim viewStatusButton As HtmlInputButton
-            Dim slNoHidden As HtmlInputHidden
-            Dim requestCodeLiteral As DataBoundLiteralControl
-            Dim requestCodeHidden As HtmlInputHidden
-            Dim requestDateLiteral As DataBoundLiteralControl
-            Dim requestDateHidden As HtmlInputHidden
-            Dim requiredDateLiteral As DataBoundLiteralControl
-            Dim requiredDateHidden As HtmlInputHidden
-            Dim componentsLiteral As DataBoundLiteralControl
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(slNoLiteral)
-            slNoHidden = __BuildControl__control12()
-            parser.AddParsedSubObject(slNoHidden)
-            requestCodeLiteral = __BuildControl__control13()
-            parser.AddParsedSubObject(requestCodeLiteral)
-            requestCodeHidden = __BuildControl__control14()
-            parser.AddParsedSubObject(requestCodeHidden)
-            requestDateLiteral = __BuildControl__control15()
-            parser.AddParsedSubObject(requestDateLiteral)
-            requestDateHidden = __BuildControl__control16()
-            parser.AddParsedSubObject(requestDateHidden)
-            requiredDateLiteral = __BuildControl__control17()
-            parser.AddParsedSubObject(requiredDateLiteral)
-            requiredDateHidden = __BuildControl__control18()
-            parser.AddParsedSubObject(requiredDateHidden)
-            componentsLiteral = __BuildControl__control19()
-            parser.AddParsedSubObject(componentsLiteral)
-            componentsHidden = __BuildControl__control20()
-            parser.AddParsedSubObject(componentsHidden)
-            departmentLiteral = __BuildControl__control21()
-            parser.AddParsedSubObject(departmentLiteral)
-            departmentHidden = __BuildControl__control22()
-            parser.AddParsedSubObject(departmentHidden)
+            parser.AddParsedSubObject(__BuildControl__control11())
+            parser.AddParsedSubObject(__BuildControl__control12())
+            parser.AddParsedSubObject(__BuildControl__control13())
+            parser.AddParsedSubObject(__BuildControl__control14())
+            parser.AddParsedSubObject(__BuildControl__control15())
+            parser.AddParsedSubObject(__BuildControl__control16())
+            parser.AddParsedSubObject(__BuildControl__control17())
+            parser.AddParsedSubObject(__BuildControl__control18())
+            parser.AddParsedSubObject(__BuildControl__control19())
+            parser.AddParsedSubObject(__BuildControl__control20())
+            parser.AddParsedSubObject(__BuildControl__control21())
+            parser.AddParsedSubObject(__BuildControl__control22())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                </td>" & vbCrLf & "                                                <td style=""width: 15%;"" align=""center"">" & vbCrLf & "                                                    "))
-            viewStatusButton = __BuildControl__control23()
-            parser.AddParsedSubObject(viewStatusButton)
+            parser.AddParsedSubObject(__BuildControl__control23())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                </td>" & vbCrLf & "                                                " & vbCrLf & "                                            </tr>" & vbCrLf & "                                        "))
         End Sub
 
@@ -516,8 +485,7 @@ Namespace ASP
             grid.TemplateControl = Me
             grid.ApplyStyleSheetSkin(Me)
             grid.CssClass = "CommonTable dataTable"
-            Dim width As New Unit(100.0R, UnitType.Percentage)
-            grid.Width = width
+            grid.Width = New Unit(100.0R, UnitType.Percentage)
             grid.ID = "grdStatusInfo"
             grid.GridLines = GridLines.None
             grid.AutoGenerateColumns = False
@@ -611,48 +579,29 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim stockRepeater As Repeater
-            Dim requestDateHidden As HtmlInputHidden
-            Dim statusProcessButton As HtmlInputButton
-            Dim noDataLabel, detailLabel As Label
-            Dim statusGrid As GridView
-            Dim donorCountSpan, countSpan As HtmlGenericControl
-            Dim registrationButton, regCloseButton As HtmlInputButton
-            Dim requestCodeHidden As HtmlInputHidden
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2566, 103, True))
-            stockRepeater = __BuildControlrptBloodBagStock()
-            parser.AddParsedSubObject(stockRepeater)
+            parser.AddParsedSubObject(__BuildControlrptBloodBagStock())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2669, 17, True))
-            noDataLabel = __BuildControlLBLnodataApproved()
-            parser.AddParsedSubObject(noDataLabel)
+            parser.AddParsedSubObject(__BuildControlLBLnodataApproved())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2686, 55, True))
-            detailLabel = __BuildControlLBLdetail()
-            parser.AddParsedSubObject(detailLabel)
+            parser.AddParsedSubObject(__BuildControlLBLdetail())
             parser.AddParsedSubObject(New LiteralControl("                        " & vbCrLf & "                                "))
-            statusGrid = __BuildControlgrdStatusInfo()
-            parser.AddParsedSubObject(statusGrid)
+            parser.AddParsedSubObject(__BuildControlgrdStatusInfo())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2741, 84, True))
-            donorCountSpan = __BuildControlspanDonorCount()
-            parser.AddParsedSubObject(donorCountSpan)
+            parser.AddParsedSubObject(__BuildControlspanDonorCount())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            countSpan = __BuildControlspnCount()
-            parser.AddParsedSubObject(countSpan)
+            parser.AddParsedSubObject(__BuildControlspnCount())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            registrationButton = __BuildControlbtnRegistration()
-            parser.AddParsedSubObject(registrationButton)
+            parser.AddParsedSubObject(__BuildControlbtnRegistration())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            regCloseButton = __BuildControlbtnRegClose()
-            parser.AddParsedSubObject(regCloseButton)
+            parser.AddParsedSubObject(__BuildControlbtnRegClose())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            requestCodeHidden = __BuildControlhidReuestCode()
-            parser.AddParsedSubObject(requestCodeHidden)
+            parser.AddParsedSubObject(__BuildControlhidReuestCode())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            requestDateHidden = __BuildControlhidRequestDate()
-            parser.AddParsedSubObject(requestDateHidden)
+            parser.AddParsedSubObject(__BuildControlhidRequestDate())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            statusProcessButton = __BuildControlbtnStatusProcess()
-            parser.AddParsedSubObject(statusProcessButton)
+            parser.AddParsedSubObject(__BuildControlbtnStatusProcess())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "            "))
         End Sub
 
